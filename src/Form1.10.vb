@@ -248,6 +248,102 @@ sakjo1:
     End Sub
 
     ''' <summary>
+    ''' Fills the eight-row block of each ward that Button30_Click built, from the patient rows
+    ''' whose item text is that ward code (block 00 counts every patient): rows 02 to 04 as
+    ''' CheckResult counts them, row 05 A>=2 and B>=3, row 06 A>=3, row 07 C>=1, per day and for
+    ''' the month. Cells meeting the criteria are coloured red.
+    ''' </summary>
+    Public Sub CheckResultAll()
+        Dim i, j, k, m, iRow, iTop As Integer : Dim sWork1() As String
+        Dim intCount(5, 32) As Integer
+        Dim sngRito(32) As Single
+        Dim sZero(32) As String
+        Dim sWorkA(10) As String
+        Dim sHead(31) As String
+        ' Same ward order as the blocks of Button30_Click.
+        sHead(1) = "00"
+        For i = 2 To 31
+            sHead(i) = gstrByoCodeName(1, i - 1)
+        Next
+        iTop = 0
+        For m = 1 To 31
+            If Len(sHead(m)) >= 1 Then iTop = iTop + 8
+        Next
+        ' Needs at least one patient row below the blocks.
+        k = ListView6.Items.Count : If k <= iTop Then Exit Sub
+        iRow = 0
+        For m = 1 To 31
+            If Len(sHead(m)) < 1 Then GoTo skip01
+            For i = 1 To 32
+                For j = 1 To 5
+                    intCount(j, i) = 0
+                Next
+                sngRito(i) = 0
+                sZero(i) = "00"
+            Next
+            For i = 1 To 31
+                For j = iTop To k - 1
+                    If sHead(m) <> "00" And ListView6.Items(j).Text <> sHead(m) Then GoTo skip02
+                    ListView6.Items(j).UseItemStyleForSubItems = False
+                    sWorkA(1) = ListView6.Items(j).SubItems(i + 3).Text & ""
+                    If Len(sWorkA(1)) >= 1 Then ListView6.Items(j).SubItems(i + 3).ForeColor = Color.Black
+                    If sWorkA(1) = "外泊" Then sWorkA(1) = ""
+                    sWork1 = Split(sWorkA(1) & "////", "/")
+                    If Val(sWork1(0)) >= 2 And Val(sWork1(1)) >= 3 Or Val(sWork1(0)) >= 3 Or Val(sWork1(2)) >= 1 Then
+                        intCount(1, i) = intCount(1, i) + 1
+                        intCount(1, 32) = intCount(1, 32) + 1
+                        ListView6.Items(j).SubItems(i + 3).ForeColor = Color.Red
+                    End If
+                    If Len(sWorkA(1)) >= 1 Then
+                        intCount(2, i) = intCount(2, i) + 1
+                        intCount(2, 32) = intCount(2, 32) + 1
+                    End If
+                    If Val(sWork1(0)) >= 2 And Val(sWork1(1)) >= 3 Then
+                        intCount(3, i) = intCount(3, i) + 1
+                        intCount(3, 32) = intCount(3, 32) + 1
+                    End If
+                    If Val(sWork1(0)) >= 3 Then
+                        intCount(4, i) = intCount(4, i) + 1
+                        intCount(4, 32) = intCount(4, 32) + 1
+                    End If
+                    If Val(sWork1(2)) >= 1 Then
+                        intCount(5, i) = intCount(5, i) + 1
+                        intCount(5, 32) = intCount(5, 32) + 1
+                    End If
+skip02:
+                Next j
+                If intCount(2, i) = 0 Then
+                    sngRito(i) = 0 : sZero(i) = "01"
+                Else
+                    sngRito(i) = Format(CSng(intCount(1, i)) / CSng(intCount(2, i)) * 100, "##0.0")
+                End If
+            Next i
+            ' Rows 02, 03, 05, 06 and 07 of the block take counts 1, 2, 3, 4 and 5.
+            For i = 1 To 32
+                ListView6.Items(iRow + 1).SubItems(i + 3).Text = intCount(1, i)
+                ListView6.Items(iRow + 2).SubItems(i + 3).Text = intCount(2, i)
+                For j = 3 To 5
+                    ListView6.Items(iRow + j + 1).SubItems(i + 3).Text = intCount(j, i)
+                Next
+            Next
+            For i = 1 To 31
+                If sZero(i) = "01" Then
+                    ListView6.Items(iRow + 3).SubItems(i + 3).Text = ""
+                Else
+                    ListView6.Items(iRow + 3).SubItems(i + 3).Text = sngRito(i)
+                End If
+            Next
+            If intCount(2, 32) >= 1 Then
+                ListView6.Items(iRow + 3).SubItems(35).Text = Format(CSng(intCount(1, 32)) / CSng(intCount(2, 32)) * 100, "##0.0")
+            Else
+                ListView6.Items(iRow + 3).SubItems(35).Text = ""
+            End If
+            iRow = iRow + 8
+skip01:
+        Next m
+    End Sub
+
+    ''' <summary>
     ''' Same per-patient fill as Button25_Click, but above the patients it builds an eight-row
     ''' heading block for the whole-ward entry and for each ward code that is set.
     ''' </summary>
