@@ -431,7 +431,7 @@ Partial Public Class Form1
 			End If
 		End With
 	End Sub
-	Private Sub Button18_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button18.Click
+	Private Sub Button18_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button18.Click, Button23.Click, Button29.Click
 		Me.Close()
 	End Sub
     ''' <summary>

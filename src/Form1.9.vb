@@ -646,6 +646,9 @@ Partial Public Class Form1
             .MultiSelect = False
             .View = View.Details
             .Columns.Add("Sortdata", 200, HorizontalAlignment.Left)
+            ' A ListView sorts only once it has a window handle, which this hidden one does not
+            ' get by itself.
+            .Handle.ToString()
         End With
 
     End Sub

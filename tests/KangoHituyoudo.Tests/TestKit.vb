@@ -49,10 +49,24 @@ Friend Module TestKit
         Query(MASTER, "INSERT INTO M_WARD (Ward_Code,Ward_NameK,DispOrder) VALUES (?,?,?)", strCode, strName, intOrder)
     End Sub
 
-    ''' <summary>Runs a handler of the form that no visible button reaches.</summary>
-    Sub Raise(target As Object, strHandler As String)
+    Sub AddStay(strSatsuei As String, strKanja As String, strName As String, strNyu As String, strTaiin As String,
+                strWard As String, Optional strRoom As String = "101", Optional strTentou As String = "")
+        Query(TRANS, "INSERT INTO T_NSDATA01 (Satsuei_ID,Kanja_ID,Kanja_NameK,Kanja_NameA,Kanja_Birth,Kanja_Gend,NyuDate,TaiinDate," &
+              "Hosp_WardCode,Hosp_Ward,ByouRoom,Tentou,Maint_Ymd) VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?)",
+              strSatsuei, strKanja, strName, strName & "カナ", "19500410", "男", strNyu, strTaiin, strWard, "病棟" & strWard, strRoom, strTentou, "20261201")
+    End Sub
+
+    ''' <summary>A day's record in T_NSDATA04, as Buttons 12 to 14 write it.</summary>
+    Sub AddDay(strKanja As String, strYmd As String, strA As String, strB As String, strC As String,
+               Optional strZain As String = "0", Optional strData01 As String = "", Optional strData04 As String = "")
+        Query(TRANS, "INSERT INTO T_NSDATA04 (Kanja_ID,Kensa_Ymd,ATen,BTen,CTen,ZainFlg,KangoData01,KangoData04,InputNurse) VALUES (?,?,?,?,?,?,?,?,?)",
+              strKanja, strYmd, strA, strB, strC, strZain, strData01, strData04, "看護師A")
+    End Sub
+
+    ''' <summary>Runs a handler of the form, as its control's event would.</summary>
+    Sub Raise(target As Object, strHandler As String, Optional args As EventArgs = Nothing)
         target.GetType().GetMethod(strHandler, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic) _
-            .Invoke(target, New Object() {target, EventArgs.Empty})
+            .Invoke(target, New Object() {target, If(args, EventArgs.Empty)})
         Application.DoEvents()
     End Sub
 
