@@ -364,9 +364,9 @@ Partial Class Form1
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(254, 5)
+        Me.Button1.Location = New System.Drawing.Point(254, 2)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(76, 28)
+        Me.Button1.Size = New System.Drawing.Size(76, 34)
         Me.Button1.TabIndex = 2
         Me.Button1.Text = "患者一覧"
         Me.Button1.UseVisualStyleBackColor = True
@@ -483,54 +483,54 @@ Partial Class Form1
         '
         'Button2
         '
-        Me.Button2.Location = New System.Drawing.Point(568, 37)
+        Me.Button2.Location = New System.Drawing.Point(568, 36)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(80, 28)
+        Me.Button2.Size = New System.Drawing.Size(80, 34)
         Me.Button2.TabIndex = 17
         Me.Button2.Text = "ID検索"
         Me.Button2.UseVisualStyleBackColor = True
         '
         'Button16
         '
-        Me.Button16.Location = New System.Drawing.Point(654, 37)
+        Me.Button16.Location = New System.Drawing.Point(654, 36)
         Me.Button16.Name = "Button16"
-        Me.Button16.Size = New System.Drawing.Size(70, 28)
+        Me.Button16.Size = New System.Drawing.Size(70, 34)
         Me.Button16.TabIndex = 18
         Me.Button16.Text = "読込"
         Me.Button16.UseVisualStyleBackColor = True
         '
         'Button17
         '
-        Me.Button17.Location = New System.Drawing.Point(730, 37)
+        Me.Button17.Location = New System.Drawing.Point(730, 36)
         Me.Button17.Name = "Button17"
-        Me.Button17.Size = New System.Drawing.Size(70, 28)
+        Me.Button17.Size = New System.Drawing.Size(70, 34)
         Me.Button17.TabIndex = 19
         Me.Button17.Text = "クリア"
         Me.Button17.UseVisualStyleBackColor = True
         '
         'Button15
         '
-        Me.Button15.Location = New System.Drawing.Point(806, 37)
+        Me.Button15.Location = New System.Drawing.Point(806, 36)
         Me.Button15.Name = "Button15"
-        Me.Button15.Size = New System.Drawing.Size(110, 28)
+        Me.Button15.Size = New System.Drawing.Size(110, 34)
         Me.Button15.TabIndex = 20
         Me.Button15.Text = "看護師登録"
         Me.Button15.UseVisualStyleBackColor = True
         '
         'Button41
         '
-        Me.Button41.Location = New System.Drawing.Point(922, 37)
+        Me.Button41.Location = New System.Drawing.Point(922, 36)
         Me.Button41.Name = "Button41"
-        Me.Button41.Size = New System.Drawing.Size(130, 28)
+        Me.Button41.Size = New System.Drawing.Size(130, 34)
         Me.Button41.TabIndex = 21
         Me.Button41.Text = "ライセンス登録"
         Me.Button41.UseVisualStyleBackColor = True
         '
         'Button18
         '
-        Me.Button18.Location = New System.Drawing.Point(1058, 37)
+        Me.Button18.Location = New System.Drawing.Point(1058, 36)
         Me.Button18.Name = "Button18"
-        Me.Button18.Size = New System.Drawing.Size(70, 28)
+        Me.Button18.Size = New System.Drawing.Size(70, 34)
         Me.Button18.TabIndex = 22
         Me.Button18.Text = "終了"
         Me.Button18.UseVisualStyleBackColor = True
@@ -612,36 +612,36 @@ Partial Class Form1
         '
         'Button10
         '
-        Me.Button10.Location = New System.Drawing.Point(233, 5)
+        Me.Button10.Location = New System.Drawing.Point(233, 2)
         Me.Button10.Name = "Button10"
-        Me.Button10.Size = New System.Drawing.Size(60, 28)
+        Me.Button10.Size = New System.Drawing.Size(60, 34)
         Me.Button10.TabIndex = 4
         Me.Button10.Text = "前日"
         Me.Button10.UseVisualStyleBackColor = True
         '
         'Button9
         '
-        Me.Button9.Location = New System.Drawing.Point(299, 5)
+        Me.Button9.Location = New System.Drawing.Point(299, 2)
         Me.Button9.Name = "Button9"
-        Me.Button9.Size = New System.Drawing.Size(60, 28)
+        Me.Button9.Size = New System.Drawing.Size(60, 34)
         Me.Button9.TabIndex = 5
         Me.Button9.Text = "表示"
         Me.Button9.UseVisualStyleBackColor = True
         '
         'Button11
         '
-        Me.Button11.Location = New System.Drawing.Point(365, 5)
+        Me.Button11.Location = New System.Drawing.Point(365, 2)
         Me.Button11.Name = "Button11"
-        Me.Button11.Size = New System.Drawing.Size(60, 28)
+        Me.Button11.Size = New System.Drawing.Size(60, 34)
         Me.Button11.TabIndex = 6
         Me.Button11.Text = "翌日"
         Me.Button11.UseVisualStyleBackColor = True
         '
         'Button39
         '
-        Me.Button39.Location = New System.Drawing.Point(431, 5)
+        Me.Button39.Location = New System.Drawing.Point(431, 2)
         Me.Button39.Name = "Button39"
-        Me.Button39.Size = New System.Drawing.Size(70, 28)
+        Me.Button39.Size = New System.Drawing.Size(70, 34)
         Me.Button39.TabIndex = 7
         Me.Button39.Text = "再表示"
         Me.Button39.UseVisualStyleBackColor = True
@@ -1865,7 +1865,7 @@ Partial Class Form1
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel1.Location = New System.Drawing.Point(6, 446)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(324, 386)
+        Me.Panel1.Size = New System.Drawing.Size(324, 380)
         Me.Panel1.TabIndex = 24
         '
         'MonthCalendar1
@@ -2011,9 +2011,9 @@ Partial Class Form1
         '
         'Button37
         '
-        Me.Button37.Location = New System.Drawing.Point(226, 299)
+        Me.Button37.Location = New System.Drawing.Point(226, 298)
         Me.Button37.Name = "Button37"
-        Me.Button37.Size = New System.Drawing.Size(88, 28)
+        Me.Button37.Size = New System.Drawing.Size(88, 34)
         Me.Button37.TabIndex = 17
         Me.Button37.Text = "転棟追加"
         Me.Button37.UseVisualStyleBackColor = True
@@ -2047,54 +2047,54 @@ Partial Class Form1
         '
         'Button20
         '
-        Me.Button20.Location = New System.Drawing.Point(122, 5)
+        Me.Button20.Location = New System.Drawing.Point(122, 2)
         Me.Button20.Name = "Button20"
-        Me.Button20.Size = New System.Drawing.Size(60, 28)
+        Me.Button20.Size = New System.Drawing.Size(60, 34)
         Me.Button20.TabIndex = 1
         Me.Button20.Text = "前月"
         Me.Button20.UseVisualStyleBackColor = True
         '
         'Button19
         '
-        Me.Button19.Location = New System.Drawing.Point(188, 5)
+        Me.Button19.Location = New System.Drawing.Point(188, 2)
         Me.Button19.Name = "Button19"
-        Me.Button19.Size = New System.Drawing.Size(60, 28)
+        Me.Button19.Size = New System.Drawing.Size(60, 34)
         Me.Button19.TabIndex = 2
         Me.Button19.Text = "表示"
         Me.Button19.UseVisualStyleBackColor = True
         '
         'Button21
         '
-        Me.Button21.Location = New System.Drawing.Point(254, 5)
+        Me.Button21.Location = New System.Drawing.Point(254, 2)
         Me.Button21.Name = "Button21"
-        Me.Button21.Size = New System.Drawing.Size(60, 28)
+        Me.Button21.Size = New System.Drawing.Size(60, 34)
         Me.Button21.TabIndex = 3
         Me.Button21.Text = "翌月"
         Me.Button21.UseVisualStyleBackColor = True
         '
         'Button42
         '
-        Me.Button42.Location = New System.Drawing.Point(320, 5)
+        Me.Button42.Location = New System.Drawing.Point(320, 2)
         Me.Button42.Name = "Button42"
-        Me.Button42.Size = New System.Drawing.Size(60, 28)
+        Me.Button42.Size = New System.Drawing.Size(60, 34)
         Me.Button42.TabIndex = 4
         Me.Button42.Text = "今月"
         Me.Button42.UseVisualStyleBackColor = True
         '
         'Button22
         '
-        Me.Button22.Location = New System.Drawing.Point(420, 5)
+        Me.Button22.Location = New System.Drawing.Point(420, 2)
         Me.Button22.Name = "Button22"
-        Me.Button22.Size = New System.Drawing.Size(60, 28)
+        Me.Button22.Size = New System.Drawing.Size(60, 34)
         Me.Button22.TabIndex = 5
         Me.Button22.Text = "印刷"
         Me.Button22.UseVisualStyleBackColor = True
         '
         'Button23
         '
-        Me.Button23.Location = New System.Drawing.Point(486, 5)
+        Me.Button23.Location = New System.Drawing.Point(486, 2)
         Me.Button23.Name = "Button23"
-        Me.Button23.Size = New System.Drawing.Size(60, 28)
+        Me.Button23.Size = New System.Drawing.Size(60, 34)
         Me.Button23.TabIndex = 6
         Me.Button23.Text = "終了"
         Me.Button23.UseVisualStyleBackColor = True
@@ -2135,63 +2135,63 @@ Partial Class Form1
         '
         'Button33
         '
-        Me.Button33.Location = New System.Drawing.Point(310, 5)
+        Me.Button33.Location = New System.Drawing.Point(310, 2)
         Me.Button33.Name = "Button33"
-        Me.Button33.Size = New System.Drawing.Size(60, 28)
+        Me.Button33.Size = New System.Drawing.Size(60, 34)
         Me.Button33.TabIndex = 3
         Me.Button33.Text = "前月"
         Me.Button33.UseVisualStyleBackColor = True
         '
         'Button34
         '
-        Me.Button34.Location = New System.Drawing.Point(376, 5)
+        Me.Button34.Location = New System.Drawing.Point(376, 2)
         Me.Button34.Name = "Button34"
-        Me.Button34.Size = New System.Drawing.Size(60, 28)
+        Me.Button34.Size = New System.Drawing.Size(60, 34)
         Me.Button34.TabIndex = 4
         Me.Button34.Text = "翌月"
         Me.Button34.UseVisualStyleBackColor = True
         '
         'Button28
         '
-        Me.Button28.Location = New System.Drawing.Point(442, 5)
+        Me.Button28.Location = New System.Drawing.Point(442, 2)
         Me.Button28.Name = "Button28"
-        Me.Button28.Size = New System.Drawing.Size(60, 28)
+        Me.Button28.Size = New System.Drawing.Size(60, 34)
         Me.Button28.TabIndex = 5
         Me.Button28.Text = "今月"
         Me.Button28.UseVisualStyleBackColor = True
         '
         'Button31
         '
-        Me.Button31.Location = New System.Drawing.Point(520, 5)
+        Me.Button31.Location = New System.Drawing.Point(520, 2)
         Me.Button31.Name = "Button31"
-        Me.Button31.Size = New System.Drawing.Size(110, 28)
+        Me.Button31.Size = New System.Drawing.Size(110, 34)
         Me.Button31.TabIndex = 6
         Me.Button31.Text = "病棟別集計"
         Me.Button31.UseVisualStyleBackColor = True
         '
         'Button32
         '
-        Me.Button32.Location = New System.Drawing.Point(636, 5)
+        Me.Button32.Location = New System.Drawing.Point(636, 2)
         Me.Button32.Name = "Button32"
-        Me.Button32.Size = New System.Drawing.Size(110, 28)
+        Me.Button32.Size = New System.Drawing.Size(110, 34)
         Me.Button32.TabIndex = 7
         Me.Button32.Text = "全病棟集計"
         Me.Button32.UseVisualStyleBackColor = True
         '
         'Button40
         '
-        Me.Button40.Location = New System.Drawing.Point(780, 5)
+        Me.Button40.Location = New System.Drawing.Point(780, 2)
         Me.Button40.Name = "Button40"
-        Me.Button40.Size = New System.Drawing.Size(60, 28)
+        Me.Button40.Size = New System.Drawing.Size(60, 34)
         Me.Button40.TabIndex = 8
         Me.Button40.Text = "印刷"
         Me.Button40.UseVisualStyleBackColor = True
         '
         'Button29
         '
-        Me.Button29.Location = New System.Drawing.Point(846, 5)
+        Me.Button29.Location = New System.Drawing.Point(846, 2)
         Me.Button29.Name = "Button29"
-        Me.Button29.Size = New System.Drawing.Size(60, 28)
+        Me.Button29.Size = New System.Drawing.Size(60, 34)
         Me.Button29.TabIndex = 9
         Me.Button29.Text = "終了"
         Me.Button29.UseVisualStyleBackColor = True
@@ -2207,9 +2207,9 @@ Partial Class Form1
         '
         'Button25
         '
-        Me.Button25.Location = New System.Drawing.Point(64, 40)
+        Me.Button25.Location = New System.Drawing.Point(64, 38)
         Me.Button25.Name = "Button25"
-        Me.Button25.Size = New System.Drawing.Size(76, 28)
+        Me.Button25.Size = New System.Drawing.Size(76, 34)
         Me.Button25.TabIndex = 11
         Me.Button25.Text = "再集計"
         Me.Button25.UseVisualStyleBackColor = True
@@ -2225,9 +2225,9 @@ Partial Class Form1
         '
         'Button30
         '
-        Me.Button30.Location = New System.Drawing.Point(218, 40)
+        Me.Button30.Location = New System.Drawing.Point(218, 38)
         Me.Button30.Name = "Button30"
-        Me.Button30.Size = New System.Drawing.Size(76, 28)
+        Me.Button30.Size = New System.Drawing.Size(76, 34)
         Me.Button30.TabIndex = 13
         Me.Button30.Text = "再集計"
         Me.Button30.UseVisualStyleBackColor = True
@@ -2243,18 +2243,18 @@ Partial Class Form1
         '
         'Button26
         '
-        Me.Button26.Location = New System.Drawing.Point(362, 40)
+        Me.Button26.Location = New System.Drawing.Point(362, 38)
         Me.Button26.Name = "Button26"
-        Me.Button26.Size = New System.Drawing.Size(76, 28)
+        Me.Button26.Size = New System.Drawing.Size(76, 34)
         Me.Button26.TabIndex = 15
         Me.Button26.Text = "集計表"
         Me.Button26.UseVisualStyleBackColor = True
         '
         'Button27
         '
-        Me.Button27.Location = New System.Drawing.Point(444, 40)
+        Me.Button27.Location = New System.Drawing.Point(444, 38)
         Me.Button27.Name = "Button27"
-        Me.Button27.Size = New System.Drawing.Size(76, 28)
+        Me.Button27.Size = New System.Drawing.Size(76, 34)
         Me.Button27.TabIndex = 16
         Me.Button27.Text = "対象者"
         Me.Button27.UseVisualStyleBackColor = True
@@ -2280,8 +2280,8 @@ Partial Class Form1
         '
         'Form1
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(1264, 862)
         Me.Controls.Add(Me.TabControl1)
         Me.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
