@@ -168,34 +168,37 @@ Partial Public Class Form1
         Dim i, j As Integer
         Dim sngX, sngY, sngWidth, sngScale As Single
         Dim fnt As New Font(plv.Font.FontFamily, 6)
-        Dim sngHeight As Single = fnt.GetHeight(e.Graphics) + 4
+        ' In points, Mono places printed text and lines alike. Margins are in 1/100 inch.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim rctPage As New RectangleF(e.MarginBounds.X * 0.72F, e.MarginBounds.Y * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
+        Dim sngHeight As Single = fnt.GetHeight(e.Graphics) + 3
 
         sngWidth = 0
         For j = 0 To plv.Columns.Count - 1
             sngWidth = sngWidth + plv.Columns(j).Width
         Next
-        sngScale = Math.Min(1, e.MarginBounds.Width / sngWidth)
-        sngY = e.MarginBounds.Top
+        ' Column widths are screen pixels, 0.75 point each.
+        sngScale = Math.Min(0.75F, rctPage.Width / sngWidth)
+        sngY = rctPage.Top
         i = -1
         Do
-            sngX = e.MarginBounds.Left
+            sngX = rctPage.Left
             For j = 0 To plv.Columns.Count - 1
                 If plv.Columns(j).Width = 0 Then Continue For
-                Dim rect As New RectangleF(sngX, sngY, plv.Columns(j).Width * sngScale, sngHeight)
-                e.Graphics.DrawRectangle(Pens.Gray, rect.X, rect.Y, rect.Width, rect.Height)
+                e.Graphics.DrawRectangle(Pens.Gray, sngX, sngY, plv.Columns(j).Width * sngScale, sngHeight)
                 If i < 0 Then
-                    e.Graphics.DrawString(plv.Columns(j).Text, fnt, Brushes.Black, rect)
+                    e.Graphics.DrawString(plv.Columns(j).Text, fnt, Brushes.Black, sngX, sngY + 1)
                 Else
                     Using brs As New SolidBrush(plv.Items(i).SubItems(j).ForeColor)
-                        e.Graphics.DrawString(plv.Items(i).SubItems(j).Text, fnt, brs, rect)
+                        e.Graphics.DrawString(plv.Items(i).SubItems(j).Text, fnt, brs, sngX, sngY + 1)
                     End Using
                 End If
-                sngX = sngX + rect.Width
+                sngX = sngX + plv.Columns(j).Width * sngScale
             Next
             sngY = sngY + sngHeight
             If i >= 0 Then mintPrintRow = mintPrintRow + 1
             i = mintPrintRow
-        Loop While i < plv.Items.Count And sngY + sngHeight <= e.MarginBounds.Bottom
+        Loop While i < plv.Items.Count And sngY + sngHeight <= rctPage.Bottom
         e.HasMorePages = mintPrintRow < plv.Items.Count
         fnt.Dispose()
     End Sub
