@@ -284,15 +284,18 @@ sakjo1:
             For i = 1 To 31
                 For j = iTop To k - 1
                     If sHead(m) <> "00" And ListView6.Items(j).Text <> sHead(m) Then GoTo skip02
-                    ListView6.Items(j).UseItemStyleForSubItems = False
                     sWorkA(1) = ListView6.Items(j).SubItems(i + 3).Text & ""
-                    If Len(sWorkA(1)) >= 1 Then ListView6.Items(j).SubItems(i + 3).ForeColor = Color.Black
+                    ' Block 00 visits every patient row, so it alone colours the cells.
+                    If sHead(m) = "00" Then
+                        ListView6.Items(j).UseItemStyleForSubItems = False
+                        If Len(sWorkA(1)) >= 1 Then ListView6.Items(j).SubItems(i + 3).ForeColor = Color.Black
+                    End If
                     If sWorkA(1) = "外泊" Then sWorkA(1) = ""
                     sWork1 = Split(sWorkA(1) & "////", "/")
                     If Val(sWork1(0)) >= 2 And Val(sWork1(1)) >= 3 Or Val(sWork1(0)) >= 3 Or Val(sWork1(2)) >= 1 Then
                         intCount(1, i) = intCount(1, i) + 1
                         intCount(1, 32) = intCount(1, 32) + 1
-                        ListView6.Items(j).SubItems(i + 3).ForeColor = Color.Red
+                        If sHead(m) = "00" Then ListView6.Items(j).SubItems(i + 3).ForeColor = Color.Red
                     End If
                     If Len(sWorkA(1)) >= 1 Then
                         intCount(2, i) = intCount(2, i) + 1
