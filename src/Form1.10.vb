@@ -50,7 +50,7 @@ Partial Public Class Form1
         Next
         iRow = iRow + 1
         End With
-        k = ListView7.Items.Count : If k = 0 Then Exit Sub
+        k = ListView7.Items.Count : If k = 0 Then ListView6.Visible = True : Exit Sub
         ' Only the year and month of this value are used.
         strNow = Format(DateTimePicker4.Value, "yyyyMMdd")
         Using cn As New OleDbConnection
@@ -457,7 +457,7 @@ skip01:
 skip01:
             Next i
         End With
-        k = ListView7.Items.Count : If k = 0 Then Exit Sub
+        k = ListView7.Items.Count : If k = 0 Then ListView6.Visible = True : Exit Sub
         strNow = Format(DateTimePicker4.Value, "yyyyMMdd")
         Using cn As New OleDbConnection
             Using cm As New OleDbCommand

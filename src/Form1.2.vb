@@ -458,7 +458,7 @@ Partial Public Class Form1
         If Len(strSatsueiID) = 0 Then
             ' A generated ID is 14 digits. Writing it back to TextBox36 means a second save from
             ' the same form finds that row and updates it instead of inserting another.
-            strSatsueiID = Format(Now, "yyyyMMddhhmmss")
+            strSatsueiID = Format(Now, "yyyyMMddHHmmss")
             TextBox36.Text = strSatsueiID
         End If
 
@@ -628,6 +628,7 @@ Partial Public Class Form1
         Catch ex As Exception
             ' Any exception from opening, reading or writing lands here, and every failure shows
             ' the same message.
+            SQLcn.Close()
             gintMsgLocation(1) = Me.Top + 500
             gintMsgLocation(2) = Me.Left + 800
             gstrMsgContents = "SQLアクセスエラー" & vbCrLf & "システム管理者のご連絡下さい。"

@@ -375,6 +375,7 @@ Partial Public Class Form1
                                     Next
                                 End With
                                 m = m + 1
+                                If m <= 100 Then strCtg(m) = aryCPX(2)
                             End If
                         End If
                         ' Column 4 carries the A, B or C score header letter for the item's

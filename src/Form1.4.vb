@@ -99,10 +99,10 @@ Partial Public Class Form1
         ' comparison with the admission date below.
         strYmd = Format(DateTimePicker2.Value, "yyyyMMdd")
 
-        intCnt = ListView4.Items.Count
+        intCnt = ListView4.SelectedItems.Count
         If intCnt >= 1 Then
-            ' This check assumes a row in ListView4 is selected whenever the list has rows. When
-            ' ListView4 is empty, no admission-date check is made at all.
+            ' The admission date comes from the selected row of ListView4. When no row is
+            ' selected, no admission-date check is made at all.
             strTarget = ListView4.SelectedItems(0).SubItems(2).Text & ""         '   日付（入院日）
             ' Both sides are compared as strings. This orders them like dates only if the
             ' admission date in column 2 is also eight digits, year then month then day, with no
@@ -192,6 +192,7 @@ Partial Public Class Form1
             ' closed.
             FrmMsg.Show()
         Catch ErrMessage
+            cnn.Close()
             gintMsgLocation(1) = Me.Top + 500
             gintMsgLocation(2) = Me.Left + 800
             gstrMsgContents = "SQLアクセスエラー" & vbCrLf & "システム管理者のご連絡下さい。"
@@ -283,7 +284,7 @@ Partial Public Class Form1
         '---------------------------------------------------------
         strKey = TextBox27.Text & ""
         strYmd = Format(DateTimePicker2.Value, "yyyyMMdd")
-        intCnt = ListView4.Items.Count
+        intCnt = ListView4.SelectedItems.Count
         If intCnt >= 1 Then
             strTarget = ListView4.SelectedItems(0).SubItems(2).Text & ""         '   日付（入院日）
             If strYmd < strTarget Then
@@ -357,6 +358,7 @@ Partial Public Class Form1
             gstrMsgContents = "B分類登録しました。"
             FrmMsg.Show()
         Catch ErrMessage
+            cnn.Close()
             gintMsgLocation(1) = Me.Top + 500
             gintMsgLocation(2) = Me.Left + 800
             gstrMsgContents = "SQLアクセスエラー" & vbCrLf & "システム管理者のご連絡下さい。"
@@ -438,7 +440,7 @@ Partial Public Class Form1
         '---------------------------------------------------------
         strKey = TextBox27.Text & ""
         strYmd = Format(DateTimePicker2.Value, "yyyyMMdd")
-        intCnt = ListView4.Items.Count
+        intCnt = ListView4.SelectedItems.Count
         If intCnt >= 1 Then
             strTarget = ListView4.SelectedItems(0).SubItems(2).Text & ""         '   日付（入院日）
             If strYmd < strTarget Then
@@ -512,6 +514,7 @@ Partial Public Class Form1
             gstrMsgContents = "C分類登録しました。"
             FrmMsg.Show()
         Catch ErrMessage
+            cnn.Close()
             gintMsgLocation(1) = Me.Top + 500
             gintMsgLocation(2) = Me.Left + 800
             gstrMsgContents = "SQLアクセスエラー" & vbCrLf & "システム管理者のご連絡下さい。"

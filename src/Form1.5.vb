@@ -377,6 +377,7 @@ Partial Public Class Form1
         ' just wrote. Both of them refresh all three lists, not only ListView1.
         SetColor()
         SetToFrame()
+        GetTenCount()
         SetTaishou()
     End Sub
 
@@ -399,6 +400,7 @@ Partial Public Class Form1
 
         SetColor()
         SetToFrame()
+        GetTenCount()
         SetTaishou()
     End Sub
 
@@ -421,6 +423,7 @@ Partial Public Class Form1
 
         SetColor()
         SetToFrame()
+        GetTenCount()
         SetTaishou()
     End Sub
 

@@ -554,9 +554,8 @@ Partial Public Class Form1
     '******新規にクリックされた時の
 
     Public Sub ClearCheckItems()
-        ' Clears columns 7 to 12 of every row in all three lists, the three score boxes TextBox23
-        ' to 25 and the stay status. TextBox26 is not touched, so it keeps its last value until a
-        ' matching row is loaded.
+        ' Clears columns 7 to 12 of every row in all three lists, the score boxes TextBox23 to 26
+        ' and the stay status.
         Dim m As Integer
         Dim n As Integer
         Dim p As Integer
@@ -603,6 +602,7 @@ Partial Public Class Form1
         TextBox24.Text = ""
         ComboBox2.Text = ""
         TextBox25.Text = ""
+        TextBox26.Text = ""
         ' The recorder is cleared only while CheckBox1 is unticked, the same rule the load
         ' applies.
         If CheckBox1.Checked = True Then

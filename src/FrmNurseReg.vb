@@ -249,6 +249,7 @@ Public Class FrmNurseReg
             wMyConnection.Close()
 
         Catch ex As Exception
+            wMyConnection.Close()
             ' Any failure, including opening the connection, ends in this single message and
             ' nothing is rethrown.
             MessageBox.Show("SQLアクセスエラー")
@@ -297,6 +298,7 @@ Public Class FrmNurseReg
             MsgBox("削除しました。")
 
         Catch ex As Exception
+            wMyConnection.Close()
             MessageBox.Show("SQLアクセスエラー")
         End Try
 

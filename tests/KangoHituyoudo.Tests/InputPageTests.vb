@@ -132,10 +132,11 @@ Public Class InputPageTests
         f.Button37.PerformClick()
         Assert.Equal("[20261205]_[02]西病棟" & vbCrLf & "[20261208]_[02]西病棟", f.TextBox35.Text)
 
+        Dim strBefore = Format(Now, "yyyyMMddHHmmss")
         Raise(f, "Button38_Click")
         Assert.Equal("登録しました。", gstrMsgContents)
         Dim strKey = f.TextBox36.Text
-        Assert.Equal(14, strKey.Length)
+        Assert.InRange(strKey, strBefore, Format(Now, "yyyyMMddHHmmss"))
         f.TextBox28.Text = "変更"
         Raise(f, "Button38_Click")
         Dim dt = Query(TRANS, "SELECT * FROM T_NSDATA01")
@@ -153,6 +154,7 @@ Public Class InputPageTests
                               AddStay("S1", "P1", "山田", "20261201", "", "01")
                           End Sub)
         LoadFirstStay(f)
+        f.ListView4.Items(0).Selected = False
         f.ComboBox3.Text = "看護師B"
         f.Button3.PerformClick()
         Raise(f, "ListView1_Click")
@@ -195,6 +197,7 @@ Public Class InputPageTests
         Assert.Equal(0, Query(TRANS, "SELECT * FROM T_NSDATA04").Rows.Count)
 
         f.DateTimePicker2.Value = #12/1/2026#
+        f.ListView4.Items(0).Selected = False
         f.Button5.PerformClick()
         f.RadioButton36.Checked = True
         f.ComboBox2.Text = "外泊"
@@ -210,8 +213,9 @@ Public Class InputPageTests
         Dim f = OpenForm1(Sub()
                               SeedWards()
                               AddStay("S1", "P1", "山田", "20261201", "", "01")
-                              AddDay("P1", "20261210", "1", "", "", "0", "1001,1]")
+                              AddDay("P1", "20261210", "2", "", "", "0", "1001,1]1002,1]")
                               AddDay("P1", "20261209", "2", "", "", "1", "1003,1]")
+                              Query(TRANS, "UPDATE T_NSDATA04 SET ZerojiCnt = '5' WHERE Kensa_Ymd = '20261210'")
                           End Sub)
         LoadFirstStay(f)
         f.Button10.PerformClick()
@@ -220,11 +224,12 @@ Public Class InputPageTests
         Assert.Equal({"2", "外泊"}, {f.TextBox23.Text, f.ComboBox2.Text})
         Assert.Equal("1", Row(f.ListView1, "1003").SubItems(10).Text)
         f.Button11.PerformClick()
-        Assert.Equal({"1", ""}, {f.TextBox23.Text, f.ComboBox2.Text})
+        Assert.Equal({"2", "", "5"}, {f.TextBox23.Text, f.ComboBox2.Text, f.TextBox26.Text})
         Assert.Equal("1", Row(f.ListView1, "1003").SubItems(8).Text)
 
         f.Button6.PerformClick()
         Assert.Equal({"", "1"}, {Row(f.ListView1, "1001").SubItems(10).Text, Row(f.ListView1, "1003").SubItems(10).Text})
+        Assert.Equal("1", f.TextBox23.Text)
         Assert.True(f.RadioButton6.Checked And f.RadioButton1.Checked)
 
         ' A fixed recorder stays; otherwise the day's recorder is shown.
@@ -235,6 +240,9 @@ Public Class InputPageTests
         f.CheckBox1.Checked = False
         f.Button9.PerformClick()
         Assert.Equal("看護師A", f.ComboBox3.Text)
+        ' A day with no record keeps nothing of the day shown before.
+        f.Button11.PerformClick()
+        Assert.Equal("", f.TextBox26.Text)
         f.Close()
     End Sub
 
