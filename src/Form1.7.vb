@@ -554,8 +554,8 @@ Partial Public Class Form1
     '******新規にクリックされた時の
 
     Public Sub ClearCheckItems()
-        ' Clears columns 7 to 12 of every row in all three lists, the score boxes TextBox23 to 26
-        ' and the stay status.
+        ' Clears columns 7 to 12 of every row in all three lists, the score boxes TextBox23 to
+        ' 25, TextBox26 (ZerojiCnt) and the stay status.
         Dim m As Integer
         Dim n As Integer
         Dim p As Integer
