@@ -5,7 +5,7 @@ Partial Public Class Form1
 
     '　 初期表示：登録処理
 
-    'A------------------------------------------------------------------------------------------------------------------------------
+    '------------------------------------------------------------------------------------------------------------------------------
     Private Sub Button12_Click(sender As System.Object, e As System.EventArgs) Handles Button12.Click
         Dim cmd As OleDbCommand
         Dim cnn As OleDbConnection
@@ -202,7 +202,7 @@ Partial Public Class Form1
     End Sub
 
     '   登録
-    'B------------------------------------------------------------------------------------------------------------------------------
+    '------------------------------------------------------------------------------------------------------------------------------
     Private Sub Button13_Click(sender As System.Object, e As System.EventArgs) Handles Button13.Click
         Dim cmd As OleDbCommand
         Dim cnn As OleDbConnection
@@ -367,7 +367,7 @@ Partial Public Class Form1
     End Sub
 
     '   登録
-    'C------------------------------------------------------------------------------------------------------------------------------
+    '------------------------------------------------------------------------------------------------------------------------------
     Private Sub Button14_Click(sender As System.Object, e As System.EventArgs) Handles Button14.Click
         Dim cmd As OleDbCommand
         Dim cnn As OleDbConnection
@@ -538,7 +538,7 @@ Partial Public Class Form1
 
     '　　点数部分ラベルクリック
 
-    'D----------------------------------------------------------------------------------------------------------------------
+    '----------------------------------------------------------------------------------------------------------------------
     Private Sub ListView3_Click(sender As Object, e As System.EventArgs) Handles ListView3.Click
         ' Opening one of GroupBox1, GroupBox10 or GroupBox18 always hides the other two, so at
         ' most one entry panel is open at a time. Clicking the same list again closes its panel.
@@ -551,7 +551,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    'E----------------------------------------------------------------------------------------------------------------------
+    '----------------------------------------------------------------------------------------------------------------------
     Private Sub ListView1_Click(sender As Object, e As System.EventArgs) Handles ListView1.Click
         ' Closing the A panel also hides the ListBox1 comment pick-list. Opening the panel does
         ' not show the list again.
@@ -565,7 +565,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    'F----------------------------------------------------------------------------------------------------------------------
+    '----------------------------------------------------------------------------------------------------------------------
     Private Sub ListView2_Click(sender As Object, e As System.EventArgs) Handles ListView2.Click
         If GroupBox10.Visible Then
             GroupBox10.Visible = False
@@ -577,7 +577,7 @@ Partial Public Class Form1
     End Sub
 
     '   ラジオボタン５
-    'G-------------------------------------------------------------------------------------------------
+    '-------------------------------------------------------------------------------------------------
     Private Sub RadioButton5_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton5.CheckedChanged
         ' CheckedChanged fires both for the button that becomes checked and for the one that loses
         ' the check. This keeps both colours current: pink when checked, pale yellow when not.
@@ -595,7 +595,7 @@ Partial Public Class Form1
     End Sub
 
     '   ラジオボタン６
-    'G-------------------------------------------------------------------------------------------------
+    '-------------------------------------------------------------------------------------------------
     Private Sub RadioButton6_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton6.CheckedChanged
         With RadioButton6
             If .Checked = True Then
@@ -609,7 +609,7 @@ Partial Public Class Form1
     End Sub
 
     '   ラジオボタン７
-    'G-------------------------------------------------------------------------------------------------
+    '-------------------------------------------------------------------------------------------------
     Private Sub RadioButton7_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton7.CheckedChanged
         With RadioButton7
             If .Checked = True Then
@@ -623,7 +623,7 @@ Partial Public Class Form1
     End Sub
 
     '   ラジオボタン８
-    'G-------------------------------------------------------------------------------------------------
+    '-------------------------------------------------------------------------------------------------
     Private Sub RadioButton8_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton8.CheckedChanged
         With RadioButton8
             If .Checked = True Then
@@ -637,7 +637,7 @@ Partial Public Class Form1
     End Sub
 
     '   ラジオボタン９
-    'G-------------------------------------------------------------------------------------------------
+    '-------------------------------------------------------------------------------------------------
     Private Sub RadioButton9_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton9.CheckedChanged
         With RadioButton9
             If .Checked = True Then
@@ -683,7 +683,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス１６
-    'H---------------------------------------------------------------------------------------------------------
+    '---------------------------------------------------------------------------------------------------------
     Private Sub TextBox16_Click(sender As System.Object, e As System.EventArgs) Handles TextBox16.Click
         Dim intWork As Integer
         intWork = ListBox3.Items.Count
@@ -699,7 +699,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス１７
-    'H---------------------------------------------------------------------------------------------------------
+    '---------------------------------------------------------------------------------------------------------
     Private Sub TextBox17_Click(sender As System.Object, e As System.EventArgs) Handles TextBox17.Click
         Dim intWork As Integer
         intWork = ListBox3.Items.Count
@@ -713,7 +713,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス１８
-    'H---------------------------------------------------------------------------------------------------------
+    '---------------------------------------------------------------------------------------------------------
     Private Sub TextBox18_Click(sender As System.Object, e As System.EventArgs) Handles TextBox18.Click
         Dim intWork As Integer
         intWork = ListBox3.Items.Count
@@ -727,7 +727,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス１９
-    'H---------------------------------------------------------------------------------------------------------
+    '---------------------------------------------------------------------------------------------------------
     Private Sub TextBox19_Click(sender As System.Object, e As System.EventArgs) Handles TextBox19.Click
         Dim intWork As Integer
         intWork = ListBox3.Items.Count
@@ -741,7 +741,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス２０
-    'H---------------------------------------------------------------------------------------------------------
+    '---------------------------------------------------------------------------------------------------------
     Private Sub TextBox20_Click(sender As System.Object, e As System.EventArgs) Handles TextBox20.Click
         Dim intWork As Integer
         intWork = ListBox3.Items.Count
@@ -755,7 +755,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス２１
-    'H---------------------------------------------------------------------------------------------------------
+    '---------------------------------------------------------------------------------------------------------
     Private Sub TextBox21_Click(sender As System.Object, e As System.EventArgs) Handles TextBox21.Click
         Dim intWork As Integer
         intWork = ListBox3.Items.Count
@@ -769,7 +769,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス２２
-    'H---------------------------------------------------------------------------------------------------------
+    '---------------------------------------------------------------------------------------------------------
     Private Sub TextBox22_Click(sender As System.Object, e As System.EventArgs) Handles TextBox22.Click
         Dim intWork As Integer
         intWork = ListBox3.Items.Count
@@ -783,7 +783,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス１
-    'I----------------------------------------------------------------------------------------------------
+    '----------------------------------------------------------------------------------------------------
     Private Sub TextBox1_Click(sender As Object, e As EventArgs) Handles TextBox1.Click
         Dim intWork As Integer
         If RadioButton2.Checked Then
@@ -810,7 +810,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス２
-    'I----------------------------------------------------------------------------------------------------
+    '----------------------------------------------------------------------------------------------------
     Private Sub TextBox2_Click(sender As System.Object, e As System.EventArgs) Handles TextBox2.Click
         Dim intWork As Integer
         ListBox1.Items.Clear()      '   ほかのラジオボタンが選択されている場合
@@ -826,7 +826,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス３
-    'I----------------------------------------------------------------------------------------------------
+    '----------------------------------------------------------------------------------------------------
     Private Sub TextBox3_Click(sender As System.Object, e As System.EventArgs) Handles TextBox3.Click
         Dim intWork As Integer
         ListBox1.Items.Clear()      '   ほかのラジオボタンが選択されている場合
@@ -842,7 +842,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス４
-    'I----------------------------------------------------------------------------------------------------
+    '----------------------------------------------------------------------------------------------------
     Private Sub TextBox4_Click(sender As System.Object, e As System.EventArgs) Handles TextBox4.Click
         Dim intWork As Integer
         ListBox1.Items.Clear()      '   ほかのラジオボタンが選択されている場合
@@ -858,7 +858,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス５
-    'I----------------------------------------------------------------------------------------------------
+    '----------------------------------------------------------------------------------------------------
     Private Sub TextBox5_Click(sender As System.Object, e As System.EventArgs) Handles TextBox5.Click
         Dim intWork As Integer
         ListBox1.Items.Clear()      '   ほかのラジオボタンが選択されている場合
@@ -874,7 +874,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス６
-    'I----------------------------------------------------------------------------------------------------
+    '----------------------------------------------------------------------------------------------------
     Private Sub TextBox6_Click(sender As System.Object, e As System.EventArgs) Handles TextBox6.Click
         Dim intWork As Integer
         ListBox1.Items.Clear()      '   ほかのラジオボタンが選択されている場合
@@ -890,7 +890,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス７
-    'I----------------------------------------------------------------------------------------------------
+    '----------------------------------------------------------------------------------------------------
     Private Sub TextBox7_Click(sender As System.Object, e As System.EventArgs) Handles TextBox7.Click
         Dim intWork As Integer
         If RadioButton14.Checked Then
@@ -915,7 +915,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス８
-    'I----------------------------------------------------------------------------------------------------
+    '----------------------------------------------------------------------------------------------------
     Private Sub TextBox8_Click(sender As System.Object, e As System.EventArgs) Handles TextBox8.Click
         Dim intWork As Integer
         ListBox1.Items.Clear()      '   ほかのラジオボタンが選択されている場合
@@ -931,7 +931,7 @@ Partial Public Class Form1
     End Sub
 
     '   テキストボックス９
-    'J---------------------------------------------------------------------------------------------------
+    '---------------------------------------------------------------------------------------------------
     Private Sub TextBox9_Click(sender As System.Object, e As System.EventArgs) Handles TextBox9.Click
         Dim intWork As Integer
         intWork = ListBox2.Items.Count
