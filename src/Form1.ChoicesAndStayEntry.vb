@@ -11,11 +11,9 @@ Partial Public Class Form1
 		' (255, 224, 192).
 		With RadioButton47
 			If .Checked = True Then
-				' The Byte casts give the same colour as the Integer overload used by the other
-				' handlers.
-				.BackColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(128, Byte), CType(255, Byte))
+				.BackColor = System.Drawing.Color.FromArgb(255, 128, 255)
 			Else
-				.BackColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(224, Byte), CType(192, Byte))
+				.BackColor = System.Drawing.Color.FromArgb(255, 224, 192)
 			End If
 		End With
 	End Sub
@@ -25,9 +23,9 @@ Partial Public Class Form1
 	Private Sub RadioButton45_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RadioButton45.CheckedChanged
 		With RadioButton45
 			If .Checked = True Then
-				.BackColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(128, Byte), CType(255, Byte))
+				.BackColor = System.Drawing.Color.FromArgb(255, 128, 255)
 			Else
-				.BackColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(224, Byte), CType(192, Byte))
+				.BackColor = System.Drawing.Color.FromArgb(255, 224, 192)
 			End If
 		End With
 	End Sub
@@ -445,7 +443,7 @@ Partial Public Class Form1
         Dim drA As OleDbDataReader
         Dim ExistFlg As String
         Dim strArrKango(20) As String
-        Dim pos As String
+        Dim pos As Integer
 
         Dim strTableName As String
 
@@ -470,9 +468,7 @@ Partial Public Class Form1
         '病棟・病室
         strArrKango(20) = ComboBox5.Text & ""
 
-        ' pos is a String under Option Strict Off, so the InStr result and the comparison with 3
-        ' rely on implicit numeric conversion. InStr gives 0 when there is no "]", which fails the
-        ' test.
+        ' InStr gives 0 when there is no "]", which fails the test.
         pos = InStr(strArrKango(20), "]")
         ' The "]" must sit at position 3 or later. For "[W1]3F", pos is 4. Index 11 is built from
         ' GetLeftString with 3, with every "[" removed, and Mid from position 5 gives "3F" for

@@ -407,17 +407,17 @@ Partial Public Class Form1
                     ' exception still propagates, and the calls after the outer Try are then
                     ' skipped.
                     If adp IsNot Nothing Then
-                        CType(adp, IDisposable).Dispose()
+                        adp.Dispose()
                     End If
                 End Try
             Finally
                 If cmd IsNot Nothing Then
-                    CType(cmd, IDisposable).Dispose()
+                    cmd.Dispose()
                 End If
             End Try
         Finally
             If conn IsNot Nothing Then
-                CType(conn, IDisposable).Dispose()
+                conn.Dispose()
             End If
         End Try
         '
@@ -497,17 +497,17 @@ Partial Public Class Form1
                     Next Index
                 Finally
                     If adp IsNot Nothing Then
-                        CType(adp, IDisposable).Dispose()
+                        adp.Dispose()
                     End If
                 End Try
             Finally
                 If cmd IsNot Nothing Then
-                    CType(cmd, IDisposable).Dispose()
+                    cmd.Dispose()
                 End If
             End Try
         Finally
             If conn IsNot Nothing Then
-                CType(conn, IDisposable).Dispose()
+                conn.Dispose()
             End If
         End Try
     End Sub
@@ -613,17 +613,17 @@ Partial Public Class Form1
                     Next Index
                 Finally
                     If adp IsNot Nothing Then
-                        CType(adp, IDisposable).Dispose()
+                        adp.Dispose()
                     End If
                 End Try
             Finally
                 If cmd IsNot Nothing Then
-                    CType(cmd, IDisposable).Dispose()
+                    cmd.Dispose()
                 End If
             End Try
         Finally
             If conn IsNot Nothing Then
-                CType(conn, IDisposable).Dispose()
+                conn.Dispose()
             End If
         End Try
     End Sub
