@@ -18,7 +18,6 @@ Partial Public Class Form1
         Dim m As Integer
         Dim n As Integer
         Dim p As Integer
-        Dim q As Integer
         Dim InpDat1(20) As String
         Dim InpDat2(20) As String
 
@@ -62,7 +61,6 @@ Partial Public Class Form1
 
         '患者データの検索用キーが無い時はエラーとしてセットする
 
-        q = 0
 
         Dim West() As String
         Dim East() As String

@@ -21,7 +21,6 @@ Partial Public Class Form1
         ' row. Rows with no stored entry keep whatever they already show.
         Dim strKanjaID() As String
         Dim strXData() As String
-        Dim strSQL As String
         Dim i As Integer
         Dim j As Integer
         Dim k As Integer
@@ -69,7 +68,6 @@ Partial Public Class Form1
         Dim row As DataRow
         Dim table As DataTable
         Dim tableName As String
-        Dim strTimeZone As String     '時間帯
         '
         Try
             cmd = New OleDbCommand
@@ -545,15 +543,11 @@ Partial Public Class Form1
     Public Sub SetNurse()
         ' Lists the nurses of the ward taken from ComboBox1 into ComboBox3, in DispOrder.
         Dim strBufW() As String
-        Dim strBufS() As String
-        Dim strSQL As String
         Dim strGairaiCode As String
-        Dim i As Integer
         Dim Index As Integer
         Dim intPos As Integer
         '-----------------------------------------
         ReDim strBufW(10)
-        ReDim strBufS(10)
         '-------------------------------------------------
         strBufW(10) = ComboBox1.Text & ""
         If Len(strBufW(10)) = 0 Then

@@ -361,7 +361,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim ii, i1Cnt As Integer
-        Dim strItem(10) As String
 
         i1Cnt = ListView1.Items.Count
         If i1Cnt = 0 Then Exit Sub
@@ -386,7 +385,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Dim ii, i1Cnt As Integer
-        Dim strItem(10) As String
 
         i1Cnt = ListView2.Items.Count
         If i1Cnt = 0 Then Exit Sub
@@ -409,7 +407,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Dim ii, i1Cnt As Integer
-        Dim strItem(10) As String
 
         i1Cnt = ListView3.Items.Count
         If i1Cnt = 0 Then Exit Sub

@@ -12,9 +12,9 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
         Dim i, j, iRow, iCol, k, l, ii As Integer : Dim sWork1(), sWork2() As String
-        Dim sWorkA(30), sWorkB(30) As String
+        Dim sWorkA(30) As String
         Dim sWorkH(10), sWorkK(10) As String
-        Dim strCheck, strNow, strHp As String
+        Dim strNow, strHp As String
         Dim sLine(2, 10) As String
         ListView6.Visible = False
         ListView6.Items.Clear()
@@ -352,9 +352,9 @@ skip01:
     ''' </summary>
     Public Sub Button30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button30.Click
         Dim i, j, iRow, iCol, k, l, ii As Integer : Dim sWork1(), sWork2() As String
-        Dim sWorkA(30), sWorkB(30) As String
+        Dim sWorkA(30) As String
         Dim sWorkH(10), sWorkK(10) As String
-        Dim strCheck, strNow, strStr, strHp As String
+        Dim strCheck, strNow, strHp As String
         Dim sLine(2, 10), sHead(2, 31) As String
         ListView6.Visible = False
         ListView6.Items.Clear()

@@ -46,7 +46,6 @@ Partial Public Class Form1
 
     Private Sub ListView4_Click(sender As Object, e As EventArgs) Handles ListView4.Click
         Dim intI As Integer
-        Dim strBuff1(10) As String
 
         intI = ListView4.Items.Count
         ' An empty list exits before any panel is hidden or reset.
@@ -131,7 +130,6 @@ Partial Public Class Form1
         Dim intLoopCounter1 As Integer
         Dim lngI As Integer
         Dim strBuff2(20) As String
-        Dim strBuff1(10)  As String
         Dim strKanjaID As String
 
         strKanjaID = TextBox27.Text & ""
@@ -233,7 +231,6 @@ Partial Public Class Form1
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
         Dim intLoopCounter1 As Integer
         Dim strBuff2(20) As String
-        Dim strBuff1(10) As String
         Dim strSatsueiID As String
 
         strSatsueiID = TextBox36.Text & ""

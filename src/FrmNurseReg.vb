@@ -64,8 +64,6 @@ Public Class FrmNurseReg
         Dim ipos As Integer
         Dim strs As String
 
-        Dim data(10) As String
-
         ' Appending "" turns Nothing into an empty string before the length check.
         head(20) = ComboBox1.Text & ""
 
