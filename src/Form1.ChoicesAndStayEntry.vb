@@ -33,7 +33,7 @@ Partial Public Class Form1
 	''' Buttons 1 to 4 and 10 to 16 share the pale (255, 255, 192) base colour. Each change to one
 	''' of them also empties and hides ListBox1.
 	''' </summary>
-	Private Sub RadioButton1_CheckedChanged1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RadioButton1.CheckedChanged
+	Private Sub RadioButton1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RadioButton1.CheckedChanged
 		With RadioButton1
 			If .Checked = True Then
 				.BackColor = System.Drawing.Color.FromArgb(255, 128, 255)

@@ -84,10 +84,6 @@ Partial Public Class Form1
     Friend WithEvents Button41 As System.Windows.Forms.Button
     Friend WithEvents Button42 As System.Windows.Forms.Button
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
-    End Sub
-
     ''' <summary>
     ''' Runs once at start-up. FrmLicense.Show is modeless, so loading carries on at once, and the
     ''' mode check below sees gstrLicenseMode as it stands when the dialog first appears, not after
