@@ -62,8 +62,8 @@ Partial Public Class Form1
         '患者データの検索用キーが無い時はエラーとしてセットする
 
 
-        Dim West() As String
-        Dim East() As String
+        Dim strBufW() As String
+        Dim strBufS() As String
         Dim strZainFlg As String
 
         '********   T_NSDATA04   *********
@@ -115,7 +115,7 @@ Partial Public Class Form1
                         InpDat1(5) = rowNursingJudgment1.Item("KangoData05").ToString()
                         InpDat1(6) = rowNursingJudgment1.Item("KangoData06").ToString()
                         ' Trailing "]" separators make Split return well over 21 pieces, so
-                        ' West(0) to West(20) exist even when the column is empty or holds few
+                        ' strBufW(0) to strBufW(20) exist even when the column is empty or holds few
                         ' entries. The empty pieces this adds fail the length test below and are
                         ' skipped.
                         InpDat1(1) = InpDat1(1) + "]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]]"
@@ -169,7 +169,7 @@ Partial Public Class Form1
 
                             'InpDat1(1)の変換（1件ずつ分割して　個別に編集して追加してゆく)
 
-                            West = Split(InpDat1(1), "]")
+                            strBufW = Split(InpDat1(1), "]")
 
                             ' Only the first 21 entries of a column are read, and any later entry
                             ' is ignored.
@@ -177,12 +177,12 @@ Partial Public Class Form1
 
                                 ' Pieces shorter than three characters, including the padding's
                                 ' empty pieces, count as no entry.
-                                If Len(West(i)) >= 3 Then
+                                If Len(strBufW(i)) >= 3 Then
 
-                                    ' Appending commas makes sure East(1) exists. Example: "X12"
+                                    ' Appending commas makes sure strBufS(1) exists. Example: "X12"
                                     ' becomes "X12,,,,,", giving key "X12" and an empty value,
                                     ' while "X12,1" gives key "X12" and value "1".
-                                    East = Split(West(i) + ",,,,,", ",")
+                                    strBufS = Split(strBufW(i) + ",,,,,", ",")
 
                                     For k = 0 To m - 1
                                         InpDat2(10) = ListView1.Items(k).SubItems.Item(0).Text & ""
@@ -190,11 +190,11 @@ Partial Public Class Form1
                                         ' The key must match the column 0 text exactly. Every list
                                         ' row with that code gets the value, and a code repeated
                                         ' in the data leaves its last value.
-                                        If InpDat2(10) = East(0) Then
+                                        If InpDat2(10) = strBufS(0) Then
                                             ' The selected day's entries from KangoData01 to 03 go
                                             ' to column 10, under the column 9 header that shows
                                             ' the picker's date.
-                                            ListView1.Items(k).SubItems(10).Text = East(1)
+                                            ListView1.Items(k).SubItems(10).Text = strBufS(1)
                                         End If
 
                                     Next
@@ -204,22 +204,22 @@ Partial Public Class Form1
 
                             'InpDat1(4)の変換（1件ずつ分割して　個別に編集して追加してゆく)
 
-                            West = Split(InpDat1(4), "]_]")
+                            strBufW = Split(InpDat1(4), "]_]")
 
                             For i = 0 To 20
 
                                 ' Entries in this format start with a four-character code followed
                                 ' by the value, so anything shorter than four characters is
                                 ' skipped.
-                                If Len(West(i)) >= 4 Then
+                                If Len(strBufW(i)) >= 4 Then
 
-                                    ' GetLeftString(West(i), 4) supplies the code that is compared
+                                    ' GetLeftString(strBufW(i), 4) supplies the code that is compared
                                     ' with column 0 below.
-                                    InpDat2(5) = GetLeftString(West(i), 4)
+                                    InpDat2(5) = GetLeftString(strBufW(i), 4)
                                     ' The value is everything after the first four characters,
                                     ' trimmed. Example: "X123 ab" gives value "ab", and an entry
                                     ' of exactly four characters gives an empty value.
-                                    InpDat2(6) = Mid((West(i) + "      "), 5)
+                                    InpDat2(6) = Mid((strBufW(i) + "      "), 5)
                                     InpDat2(6) = Trim(InpDat2(6))
 
                                     For k = 0 To m - 1
@@ -241,20 +241,20 @@ Partial Public Class Form1
 
                             'InpDat1(2)の変換（1件ずつ分割して　個別に編集して追加してゆく)
 
-                            West = Split(InpDat1(2), "]")
+                            strBufW = Split(InpDat1(2), "]")
 
                             For i = 0 To 20
 
-                                If Len(West(i)) >= 3 Then
+                                If Len(strBufW(i)) >= 3 Then
 
-                                    East = Split(West(i) + ",,,,,", ",")
+                                    strBufS = Split(strBufW(i) + ",,,,,", ",")
 
                                     For k = 0 To n - 1
 
                                         InpDat2(10) = ListView2.Items(k).SubItems.Item(0).Text & ""
 
-                                        If InpDat2(10) = East(0) Then
-                                            ListView2.Items(k).SubItems(10).Text = East(1)
+                                        If InpDat2(10) = strBufS(0) Then
+                                            ListView2.Items(k).SubItems(10).Text = strBufS(1)
                                         End If
                                     Next
                                 End If
@@ -262,14 +262,14 @@ Partial Public Class Form1
 
                             'InpDat1(5)の変換（1件ずつ分割して　個別に編集して追加してゆく)
 
-                            West = Split(InpDat1(5), "]_]")
+                            strBufW = Split(InpDat1(5), "]_]")
 
                             For i = 0 To 20
 
-                                If Len(West(i)) >= 4 Then
+                                If Len(strBufW(i)) >= 4 Then
 
-                                    InpDat2(5) = GetLeftString(West(i), 4)
-                                    InpDat2(6) = Mid((West(i) + "      "), 5)
+                                    InpDat2(5) = GetLeftString(strBufW(i), 4)
+                                    InpDat2(6) = Mid((strBufW(i) + "      "), 5)
                                     InpDat2(6) = Trim(InpDat2(6))
 
                                     For k = 0 To n - 1
@@ -289,20 +289,20 @@ Partial Public Class Form1
 
                             'InpDat1(3)の変換（1件ずつ分割して　個別に編集して追加してゆく)
 
-                            West = Split(InpDat1(3), "]")
+                            strBufW = Split(InpDat1(3), "]")
 
                             For i = 0 To 20
 
-                                If Len(West(i)) >= 3 Then
+                                If Len(strBufW(i)) >= 3 Then
 
-                                    East = Split(West(i) + ",,,,,", ",")
+                                    strBufS = Split(strBufW(i) + ",,,,,", ",")
 
                                     For k = 0 To p - 1
 
                                         InpDat2(10) = ListView3.Items(k).SubItems.Item(0).Text & ""
 
-                                        If InpDat2(10) = East(0) Then
-                                            ListView3.Items(k).SubItems(10).Text = East(1)
+                                        If InpDat2(10) = strBufS(0) Then
+                                            ListView3.Items(k).SubItems(10).Text = strBufS(1)
                                         End If
 
                                     Next
@@ -312,14 +312,14 @@ Partial Public Class Form1
 
                             'InpDat1(6)の変換（1件ずつ分割して　個別に編集して追加してゆく)
 
-                            West = Split(InpDat1(6), "]_]")
+                            strBufW = Split(InpDat1(6), "]_]")
 
                             For i = 0 To 20
 
-                                If Len(West(i)) >= 4 Then
+                                If Len(strBufW(i)) >= 4 Then
 
-                                    InpDat2(5) = GetLeftString(West(i), 4)
-                                    InpDat2(6) = Mid((West(i) + "      "), 5)
+                                    InpDat2(5) = GetLeftString(strBufW(i), 4)
+                                    InpDat2(6) = Mid((strBufW(i) + "      "), 5)
                                     InpDat2(6) = Trim(InpDat2(6))
 
                                     For k = 0 To p - 1
@@ -385,23 +385,23 @@ Partial Public Class Form1
 
                             'InpDat1(1)の変換（1件ずつ分割して　個別に編集して追加してゆく)
 
-                            West = Split(InpDat1(1), "]")
+                            strBufW = Split(InpDat1(1), "]")
 
                             For i = 0 To 20
 
-                                If Len(West(i)) >= 3 Then
+                                If Len(strBufW(i)) >= 3 Then
 
-                                    East = Split(West(i) + ",,,,,", ",")
+                                    strBufS = Split(strBufW(i) + ",,,,,", ",")
 
                                     For k = 0 To m - 1
 
                                         InpDat2(10) = ListView1.Items(k).SubItems.Item(0).Text & ""
 
-                                        If InpDat2(10) = East(0) Then
+                                        If InpDat2(10) = strBufS(0) Then
                                             ' The previous day's entries from KangoData01 to 03 go
                                             ' to column 8, under the column 7 header that shows
                                             ' the day before.
-                                            ListView1.Items(k).SubItems(8).Text = East(1)
+                                            ListView1.Items(k).SubItems(8).Text = strBufS(1)
                                         End If
 
                                     Next
@@ -411,14 +411,14 @@ Partial Public Class Form1
 
                             'InpDat1(4)の変換（1件ずつ分割して　個別に編集して追加してゆく)
 
-                            West = Split(InpDat1(4), "]_]")
+                            strBufW = Split(InpDat1(4), "]_]")
 
                             For i = 0 To 20
 
-                                If Len(West(i)) >= 4 Then
+                                If Len(strBufW(i)) >= 4 Then
 
-                                    InpDat2(5) = GetLeftString(West(i), 4)
-                                    InpDat2(6) = Mid((West(i) + "      "), 5)
+                                    InpDat2(5) = GetLeftString(strBufW(i), 4)
+                                    InpDat2(6) = Mid((strBufW(i) + "      "), 5)
                                     InpDat2(6) = Trim(InpDat2(6))
 
                                     For k = 0 To m - 1
@@ -439,20 +439,20 @@ Partial Public Class Form1
 
                             'InpDat1(2)の変換（1件ずつ分割して　個別に編集して追加してゆく)
 
-                            West = Split(InpDat1(2), "]")
+                            strBufW = Split(InpDat1(2), "]")
 
                             For i = 0 To 20
 
-                                If Len(West(i)) >= 3 Then
+                                If Len(strBufW(i)) >= 3 Then
 
-                                    East = Split(West(i) + ",,,,,", ",")
+                                    strBufS = Split(strBufW(i) + ",,,,,", ",")
 
                                     For k = 0 To n - 1
 
                                         InpDat2(10) = ListView2.Items(k).SubItems.Item(0).Text & ""
 
-                                        If InpDat2(10) = East(0) Then
-                                            ListView2.Items(k).SubItems(8).Text = East(1)
+                                        If InpDat2(10) = strBufS(0) Then
+                                            ListView2.Items(k).SubItems(8).Text = strBufS(1)
                                         End If
 
                                     Next
@@ -462,14 +462,14 @@ Partial Public Class Form1
 
                             'InpDat1(5)の変換（1件ずつ分割して　個別に編集して追加してゆく)
 
-                            West = Split(InpDat1(5), "]_]")
+                            strBufW = Split(InpDat1(5), "]_]")
 
                             For i = 0 To 20
 
-                                If Len(West(i)) >= 4 Then
+                                If Len(strBufW(i)) >= 4 Then
 
-                                    InpDat2(5) = GetLeftString(West(i), 4)
-                                    InpDat2(6) = Mid((West(i) + "      "), 5)
+                                    InpDat2(5) = GetLeftString(strBufW(i), 4)
+                                    InpDat2(6) = Mid((strBufW(i) + "      "), 5)
                                     InpDat2(6) = Trim(InpDat2(6))
 
                                     For k = 0 To n - 1
@@ -489,20 +489,20 @@ Partial Public Class Form1
 
                             'InpDat1(3)の変換（1件ずつ分割して　個別に編集して追加してゆく)
 
-                            West = Split(InpDat1(3), "]")
+                            strBufW = Split(InpDat1(3), "]")
 
                             For i = 0 To 20
 
-                                If Len(West(i)) >= 3 Then
+                                If Len(strBufW(i)) >= 3 Then
 
-                                    East = Split(West(i) + ",,,,,", ",")
+                                    strBufS = Split(strBufW(i) + ",,,,,", ",")
 
                                     For k = 0 To p - 1
 
                                         InpDat2(10) = ListView3.Items(k).SubItems.Item(0).Text & ""
 
-                                        If InpDat2(10) = East(0) Then
-                                            ListView3.Items(k).SubItems(8).Text = East(1)
+                                        If InpDat2(10) = strBufS(0) Then
+                                            ListView3.Items(k).SubItems(8).Text = strBufS(1)
                                         End If
 
                                     Next
@@ -512,14 +512,14 @@ Partial Public Class Form1
 
                             'InpDat1(6)の変換（1件ずつ分割して　個別に編集して追加してゆく)
 
-                            West = Split(InpDat1(6), "]_]")
+                            strBufW = Split(InpDat1(6), "]_]")
 
                             For i = 0 To 20
 
-                                If Len(West(i)) >= 4 Then
+                                If Len(strBufW(i)) >= 4 Then
 
-                                    InpDat2(5) = GetLeftString(West(i), 4)
-                                    InpDat2(6) = Mid((West(i) + "      "), 5)
+                                    InpDat2(5) = GetLeftString(strBufW(i), 4)
+                                    InpDat2(6) = Mid((strBufW(i) + "      "), 5)
                                     InpDat2(6) = Trim(InpDat2(6))
 
                                     For k = 0 To p - 1

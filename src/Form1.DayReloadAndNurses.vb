@@ -543,7 +543,7 @@ Partial Public Class Form1
     Public Sub SetNurse()
         ' Lists the nurses of the ward taken from ComboBox1 into ComboBox3, in DispOrder.
         Dim strBufW() As String
-        Dim strGairaiCode As String
+        Dim strWardCode As String
         Dim Index As Integer
         Dim intPos As Integer
         '-----------------------------------------
@@ -554,19 +554,19 @@ Partial Public Class Form1
             Exit Sub
         End If
         '------------------------------------------
-        strGairaiCode = ""
+        strWardCode = ""
         ' The ward code is the text before the first "]" with every "[" removed. For example,
         ' "[W3]East" has "]" at position 4, so its left 3 characters "[W3" become "W3".
         intPos = InStr(strBufW(10), "]")
         ' Requiring "]" at position 3 or later rejects "]…" and "[]…", which would leave no code.
         If intPos >= 3 Then
-            strGairaiCode = GetLeftString(strBufW(10), intPos - 1)
-            strGairaiCode = Replace(strGairaiCode, "[", "")
+            strWardCode = GetLeftString(strBufW(10), intPos - 1)
+            strWardCode = Replace(strWardCode, "[", "")
         Else
         End If
         ' Leaving here happens before ComboBox3 is cleared, so a previous ward's nurse list stays
         ' in place.
-        If Len(strGairaiCode) = 0 Then
+        If Len(strWardCode) = 0 Then
             Exit Sub
         End If
         '------------------------------------------
@@ -594,7 +594,7 @@ Partial Public Class Form1
                     cmd.CommandText = "SELECT * from " & tableName _
                                     & " WHERE ByoutouCode = ?" _
                                     & " ORDER BY DispOrder"
-                    cmd.Parameters.AddWithValue("@ByoutouCode", strGairaiCode)
+                    cmd.Parameters.AddWithValue("@ByoutouCode", strWardCode)
                     adp.SelectCommand = cmd
                     adp.Fill(ds, tableName)
                     table = ds.Tables(tableName)

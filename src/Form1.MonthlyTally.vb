@@ -83,7 +83,7 @@ Partial Public Class Form1
 
                         ' A patient with no ID still gets a grid row. The jump lands before iRow
                         ' is incremented, so iRow stays equal to the row index.
-                        If Len(strHp) < 1 Then GoTo sakjo1
+                        If Len(strHp) < 1 Then GoTo NextPatient
                         cm.Connection = cn
                         cm.CommandText = "SELECT * FROM T_NSDATA04 Where Kanja_ID = ? ORDER BY Kensa_Ymd DESC"
                         cm.Parameters.Clear()
@@ -102,7 +102,7 @@ Partial Public Class Form1
                             sWorkH(10) = dr("Kensa_Ymd").ToString()
                             ' The query returns every date for the patient. Only records whose
                             ' first six characters match the picker's yyyyMM are placed.
-                            If GetLeftString(sWorkH(10), 6) <> GetLeftString(strNow, 6) Then GoTo jumpA1
+                            If GetLeftString(sWorkH(10), 6) <> GetLeftString(strNow, 6) Then GoTo NextRecord
 
                             For ii = 1 To 10
                                 sLine(1, ii) = "" : sLine(2, ii) = ""
@@ -114,12 +114,12 @@ Partial Public Class Form1
                             For ii = 0 To sWork1.Length - 1
                                 ' Entries under 18 characters are skipped. That is the length of
                                 ' two 8-digit dates and two commas.
-                                If Len(sWork1(ii)) < 18 Then GoTo jump34
+                                If Len(sWork1(ii)) < 18 Then GoTo NextPeriod
                                 sWork2 = Split(sWork1(ii) & ",,,", ",")
-                                If Len(sWork2(0)) < 1 Then GoTo jump34
+                                If Len(sWork2(0)) < 1 Then GoTo NextPeriod
                                 ' Only periods whose code equals ListView7 subitem 11 count as
                                 ' admission periods for this grid.
-                                If sWork2(0) <> sWorkK(3) Then GoTo jump34
+                                If sWork2(0) <> sWorkK(3) Then GoTo NextPeriod
                                 ' At most 10 periods are kept per patient. Any further matching
                                 ' entries are dropped.
                                 For l = 1 To 10
@@ -129,7 +129,7 @@ Partial Public Class Form1
                                         Exit For
                                     End If
                                 Next
-jump34:
+NextPeriod:
                             Next
                             ' "01" marks that the record date lies inside one of the patient's
                             ' periods.
@@ -142,7 +142,7 @@ jump34:
                                     If sWorkH(10) >= sLine(1, ii) And sWorkH(10) <= sLine(2, ii) Then sWorkA(1) = "01"
                                 End If
                             Next
-                            If sWorkA(1) <> "01" Then GoTo jumpA1
+                            If sWorkA(1) <> "01" Then GoTo NextRecord
                             ' The day in the last two digits of Kensa_Ymd picks the column. For
                             ' example, "20240315" gives 15 + 3 = subitem 18.
                             iCol = Val(GetRightString(sWorkH(10), 2)) + 3
@@ -156,12 +156,12 @@ jump34:
                                     .Items(iRow).SubItems(iCol).Text = sWorkH(4) & "/" & sWorkH(5) & "/" & sWorkH(6)
                                 End If
                             End With
-jumpA1:
+NextRecord:
                         Next j
                         ' The adapter fills the same named table for every patient. Clearing it
                         ' here keeps the next patient's Fill from adding to this patient's rows.
                         dt.Clear()
-sakjo1:
+NextPatient:
                         iRow = iRow + 1
                     Next i
                 End Using
@@ -273,7 +273,7 @@ sakjo1:
         k = ListView6.Items.Count : If k <= iTop Then Exit Sub
         iRow = 0
         For m = 1 To 31
-            If Len(sHead(m)) < 1 Then GoTo skip01
+            If Len(sHead(m)) < 1 Then GoTo NextWard
             For i = 1 To 32
                 For j = 1 To 5
                     intCount(j, i) = 0
@@ -283,7 +283,7 @@ sakjo1:
             Next
             For i = 1 To 31
                 For j = iTop To k - 1
-                    If sHead(m) <> "00" And ListView6.Items(j).Text <> sHead(m) Then GoTo skip02
+                    If sHead(m) <> "00" And ListView6.Items(j).Text <> sHead(m) Then GoTo NextRow
                     sWorkA(1) = ListView6.Items(j).SubItems(i + 3).Text & ""
                     ' Block 00 visits every patient row, so it alone colours the cells.
                     If sHead(m) = "00" Then
@@ -313,7 +313,7 @@ sakjo1:
                         intCount(5, i) = intCount(5, i) + 1
                         intCount(5, 32) = intCount(5, 32) + 1
                     End If
-skip02:
+NextRow:
                 Next j
                 If intCount(2, i) = 0 Then
                     sngRito(i) = 0 : sZero(i) = "01"
@@ -342,7 +342,7 @@ skip02:
                 ListView6.Items(iRow + 3).SubItems(35).Text = ""
             End If
             iRow = iRow + 8
-skip01:
+NextWard:
         Next m
     End Sub
 
@@ -373,7 +373,7 @@ skip01:
 
             For i = 1 To 31
                 ' Blank ward codes get no block.
-                If Len(sHead(1, i)) < 1 Then GoTo skip01
+                If Len(sHead(1, i)) < 1 Then GoTo NextWard
                 ' Rows are keyed by ward code plus suffix 01–07 or 09.
                 strCheck = sHead(1, i) & "01"
                 .Items.Add("", iRow)
@@ -454,7 +454,7 @@ skip01:
                     .Items(iRow).SubItems.Add("")
                 Next
                 iRow = iRow + 1
-skip01:
+NextWard:
             Next i
         End With
         k = ListView7.Items.Count : If k = 0 Then ListView6.Visible = True : Exit Sub
@@ -487,7 +487,7 @@ skip01:
                             Next
                         End With
 
-                        If Len(strHp) < 1 Then GoTo sakjo1
+                        If Len(strHp) < 1 Then GoTo NextPatient
                         cm.Connection = cn
                         cm.CommandText = "SELECT * FROM T_NSDATA04 Where Kanja_ID = ? ORDER BY Kensa_Ymd DESC"
                         cm.Parameters.Clear()
@@ -504,17 +504,17 @@ skip01:
                             sWorkH(5) = dr("BTen").ToString()
                             sWorkH(6) = dr("CTen").ToString()
                             sWorkH(10) = dr("Kensa_Ymd").ToString()
-                            If GetLeftString(sWorkH(10), 6) <> GetLeftString(strNow, 6) Then GoTo jumpA1
+                            If GetLeftString(sWorkH(10), 6) <> GetLeftString(strNow, 6) Then GoTo NextRecord
 
                             For ii = 1 To 10
                                 sLine(1, ii) = "" : sLine(2, ii) = ""
                             Next
                             sWork1 = Split(sWorkK(2) & "]]", "]")
                             For ii = 0 To sWork1.Length - 1
-                                If Len(sWork1(ii)) < 18 Then GoTo jump34
+                                If Len(sWork1(ii)) < 18 Then GoTo NextPeriod
                                 sWork2 = Split(sWork1(ii) & ",,,", ",")
-                                If Len(sWork2(0)) < 1 Then GoTo jump34
-                                If sWork2(0) <> sWorkK(3) Then GoTo jump34
+                                If Len(sWork2(0)) < 1 Then GoTo NextPeriod
+                                If sWork2(0) <> sWorkK(3) Then GoTo NextPeriod
                                 For l = 1 To 10
                                     If Len(sLine(1, l)) = 0 Then
                                         sLine(1, l) = sWork2(1)
@@ -522,7 +522,7 @@ skip01:
                                         Exit For
                                     End If
                                 Next
-jump34:
+NextPeriod:
                             Next
                             sWorkA(1) = "00"
                             For ii = 1 To 10
@@ -530,7 +530,7 @@ jump34:
                                     If sWorkH(10) >= sLine(1, ii) And sWorkH(10) <= sLine(2, ii) Then sWorkA(1) = "01"
                                 End If
                             Next
-                            If sWorkA(1) <> "01" Then GoTo jumpA1
+                            If sWorkA(1) <> "01" Then GoTo NextRecord
                             iCol = Val(GetRightString(sWorkH(10), 2)) + 3
                             With ListView6
                                 If sWorkH(3) = "1" Then
@@ -539,10 +539,10 @@ jump34:
                                     .Items(iRow).SubItems(iCol).Text = sWorkH(4) & "/" & sWorkH(5) & "/" & sWorkH(6)
                                 End If
                             End With
-jumpA1:
+NextRecord:
                         Next j
                         dt.Clear()
-sakjo1:
+NextPatient:
                         iRow = iRow + 1
                     Next i
                 End Using

@@ -94,19 +94,19 @@ Partial Public Class Form1
 
     Private Sub ListView4_ColumnClick(sender As Object, e As ColumnClickEventArgs) Handles ListView4.ColumnClick
         Dim lngLoopCounter As Integer
-        Dim lngColumn1 As Integer
-        Dim lngCount As Integer
+        Dim lngItemCount As Integer
+        Dim lngColumn As Integer
 
-        lngColumn1 = ListView4.Items.Count
-        If lngColumn1 = 0 Then Exit Sub
+        lngItemCount = ListView4.Items.Count
+        If lngItemCount = 0 Then Exit Sub
 
-        lngCount = e.Column
+        lngColumn = e.Column
         With ListView4
-            For lngLoopCounter = 0 To lngColumn1 - 1
+            For lngLoopCounter = 0 To lngItemCount - 1
                 ' ListView.Sort with no custom comparer orders by the item text, so the clicked
                 ' column is copied into column 0. Column 0 is then overwritten on screen, which is
                 ' why NyuDate is also kept in column 2.
-                .Items(lngLoopCounter).SubItems(0).Text = .Items(lngLoopCounter).SubItems(lngCount).Text & ""
+                .Items(lngLoopCounter).SubItems(0).Text = .Items(lngLoopCounter).SubItems(lngColumn).Text & ""
             Next
         End With
 
