@@ -480,13 +480,13 @@ Partial Public Class Form1
             strArrKango(4) = Mid(strArrKango(20), pos + 1)
         End If
 
-        '入院日
+        '退院予定日
         strArrKango(1) = Replace(TextBox34.Text & "", "/", "")
 
-        '退院日
+        '入院日
         strArrKango(2) = Replace(TextBox33.Text & "", "/", "")
 
-        '看護PC識別
+        '病室
         strArrKango(5) = ComboBox6.Text & ""
 
         '患者ＩＤ
@@ -495,7 +495,7 @@ Partial Public Class Form1
         '漢字氏名
         strArrKango(7) = TextBox28.Text & ""
 
-        '漢字氏名
+        'カナ氏名
         strArrKango(8) = TextBox29.Text & ""
 
         '生年月日
@@ -504,7 +504,7 @@ Partial Public Class Form1
         '性別
         strArrKango(10) = TextBox30.Text & ""
 
-        '天頭
+        '転棟
         strArrKango(12) = TextBox35.Text & ""
 
         '保守更新ＹＭＤ

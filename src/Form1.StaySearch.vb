@@ -76,10 +76,10 @@ Partial Public Class Form1
         ListBox3.Visible = False
 
         ' Counters reset to "0" so the newly picked record starts from a clean state.
-        TextBox23.Text = "0"    'ﾌﾞﾚｰﾄﾞｸﾗﾑNo+1
-        TextBox24.Text = "0"    'ﾌﾞﾚｰﾄﾞｸﾗﾑNo
-        TextBox25.Text = "0"    'ﾌﾞﾚｰﾄﾞｹﾞﾙ数  
-        TextBox26.Text = ""     'ﾌﾞﾚｰﾄﾞｸﾗﾑNO
+        TextBox23.Text = "0"    'A得点
+        TextBox24.Text = "0"    'B得点
+        TextBox25.Text = "0"    'C得点
+        TextBox26.Text = ""     '０時分単位
         TextBox26.Visible = False
 
         ' Column 1 holds Satsuei_ID and column 8 holds Kanja_ID, as laid out in Button2_Click.
