@@ -415,7 +415,7 @@ Partial Public Class Form1
 
     Sub PathSet()
         Dim i As Integer
-        Dim strAryAAA() As String
+        Dim strAryFolder() As String
         Dim strPath As String
         Dim strFilename As String
         Dim strFullPath As String
@@ -440,16 +440,16 @@ Partial Public Class Form1
         Loop
         sr.Close()
         ' Only the first line is used. It must hold at least two comma-separated folders, or
-        ' strAryAAA(1) is out of range, and an empty file fails the same way. Each folder is
+        ' strAryFolder(1) is out of range, and an empty file fails the same way. Each folder is
         ' joined straight to the file name, so it needs a trailing "\". For example,
         ' "D:\trans\,D:\master\" gives "D:\trans\KangodoTRANS.mdb".
-        strAryAAA = Split(strAns, ",")
+        strAryFolder = Split(strAns, ",")
         ' The Microsoft.Jet.OLEDB.4.0 provider exists only for 32-bit processes, so both
         ' connections fail in a 64-bit process.
         gstrConnKangodoTRANS = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _
-                strAryAAA(0) & "KangodoTRANS.mdb;Persist Security Info=False"
+                strAryFolder(0) & "KangodoTRANS.mdb;Persist Security Info=False"
         gstrConnKangodoMASTER = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _
-                strAryAAA(1) & "KangodoMASTER.mdb;Persist Security Info=False"
+                strAryFolder(1) & "KangodoMASTER.mdb;Persist Security Info=False"
     End Sub
 
     ''' <summary>
